@@ -4,7 +4,7 @@ Partial Class MyApplication
 
     Protected Overrides Sub OnCreateMainForm()
         ' Only Windows 6+ exports this call; run it before MainForm exists.
-        If Environment.OSVersion.Version.Major >= 6 Then
+        If Environment.OSVersion.Platform = PlatformID.Win32NT AndAlso Environment.OSVersion.Version.Major >= 6 Then
             SetProcessDPIAware()
         End If
         Me.MainForm = My.Forms.MainForm

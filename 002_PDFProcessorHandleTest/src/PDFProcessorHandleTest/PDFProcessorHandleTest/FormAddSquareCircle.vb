@@ -111,7 +111,7 @@ Partial Public Class FormAddSquareCircle
             Return
         End Try
         Application.UseWaitCursor = False
-        Utils.Log(Me, "AddQuareCircle")
+        Utils.Log(Me, "AddSquareCircle")
     End Sub
 End Class
 End Namespace

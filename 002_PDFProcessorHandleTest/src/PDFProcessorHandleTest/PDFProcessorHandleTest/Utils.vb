@@ -25,6 +25,21 @@ Namespace PDFProcessorHandleTest.PDFProcessorHandleTest
 			mainForm.Log(message)
 		End Sub
 
+		''' <summary>
+		''' What a sheet does when its handle call fails: clears the wait cursor, then offers the trial extension for
+		''' an expired licence, or shows the error's message.
+		''' </summary>
+		Public Shared Sub ShowError(ByVal ex As System.Runtime.InteropServices.COMException)
+			Application.UseWaitCursor = False
+			If ex.ErrorCode = &H8005000C Then
+				If MessageBox.Show("Your license has expired." & Environment.NewLine & Environment.NewLine & "Would you like to request a trial extension? Clicking Yes will launch your web browser.", "License Expired", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
+					System.Diagnostics.Process.Start("http://www.pdfonline.com/easypdf/sdk/faqs/requesting-trial-extension.htm")
+				End If
+			Else
+				MessageBox.Show(ex.Message)
+			End If
+		End Sub
+
 		Public Shared Function ParseColor(ByVal text As String, ByRef colorref As UInt32) As Boolean
 			Try
 				Dim color__1 As Color = ColorTranslator.FromHtml(text)

@@ -1,0 +1,36 @@
+Imports System.Runtime.InteropServices
+Imports BCL.easyPDF8.Interop.EasyPDFProcessor
+
+Namespace PDFProcessorHandleTest.PDFProcessorHandleTest
+Partial Public Class FormGetPageCount
+    Private ReadOnly Property PdfHandle() As PDFProcessorHandle
+        Get
+            Return Utils.GetHandle(Me)
+        End Get
+    End Property
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub buttonExecute_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If PdfHandle Is Nothing Then
+            MessageBox.Show("You have to open a handle first.")
+            Return
+        End If
+
+        Dim pageCount As Integer
+
+        Application.UseWaitCursor = True
+        Try
+            pageCount = PdfHandle.GetPageCount()
+        Catch ex As COMException
+            Utils.ShowError(ex)
+            Return
+        End Try
+        Application.UseWaitCursor = False
+        Utils.Log(Me, "GetPageCount")
+        Utils.Log(Me, "Page count: " & pageCount)
+    End Sub
+End Class
+End Namespace
