@@ -40,10 +40,14 @@ Public MustInherit Class MainFormHarness
             If open.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(Field(open, "msgbox_text"))
                 open.Close()
+            ElseIf open.GetType().Name = "DialogForm" AndAlso FileNames.Count = 0 Then
+                open.Close()
             ElseIf open.GetType().Name = "DialogForm" Then
+                ' Confirmed after this tick, so that a box the dialog shows in turn is answered by the next one.
                 Dim dialog As Object = Field(open, "owner")
+                Dim confirm As Button = Field(dialog, "openSaveButton")
                 Field(dialog, "fileNameComboBox").Text = FileNames.Dequeue()
-                Field(dialog, "openSaveButton").PerformClick()
+                open.BeginInvoke(New MethodInvoker(AddressOf confirm.PerformClick))
             End If
         Next
     End Sub
@@ -62,16 +66,32 @@ Public MustInherit Class MainFormHarness
     End Function
 
     ''' <summary>
-    ''' A PDF of blank pages in the test's folder, with an author in its document info.
+    ''' A PDF of blank A4 pages in the test's folder, with an author in its document info, changed further by change.
     ''' </summary>
-    Protected Function MakePdf(name As String, pages As Integer) As String
+    Protected Function MakePdf(name As String, pages As Integer, Optional change As Action(Of PdfDocument) = Nothing) As String
         Dim document As New PdfDocument()
         For page As Integer = 1 To pages
             document.AddPage()
         Next
         document.Info.Author = "Original author"
+        change?.Invoke(document)
         document.Save(Path.Combine(Folder, name))
         Return Path.Combine(Folder, name)
+    End Function
+
+    ''' <summary>
+    ''' Opens a handle on the input (a new two-page PDF when none is given), picks the sheet, fills in its fields
+    ''' given as name and text pairs, presses its button and closes the handle; returns the output PDF.
+    ''' </summary>
+    Protected Function RunSheet(name As String, input As String, ParamArray fields As String()) As String
+        Dim output As String = OpenHandle(If(input, MakePdf(name & ".pdf", 2)))
+        Dim sheet As Form = Pick(name)
+        For index As Integer = 0 To fields.Length - 1 Step 2
+            Field(sheet, fields(index)).Text = fields(index + 1)
+        Next
+        Execute(sheet)
+        CloseHandle()
+        Return output
     End Function
 
     ''' <summary>
@@ -81,6 +101,8 @@ Public MustInherit Class MainFormHarness
         Dim output As String = Path.Combine(Folder, "out-" & Path.GetFileName(input))
         FileNames.Enqueue(input)
         FileNames.Enqueue(output)
+        Field(Form, "openFileDialog1").InitialDirectory = Folder
+        Field(Form, "saveFileDialog1").InitialDirectory = Folder
         Field(Form, "buttonOpen").PerformClick()
         Return output
     End Function

@@ -352,7 +352,9 @@ Namespace BCL.easyPDF8.Interop.EasyPDFProcessor
         End Function
 
         Private Shared Function Brush(colorref As UInteger, opacity As Double) As XBrush
-            Return New XSolidBrush(XColor.FromArgb(CInt(Math.Max(0, Math.Min(100, opacity)) * 2.55), CInt(colorref And &HFF), CInt(colorref >> 8 And &HFF), CInt(colorref >> 16 And &HFF)))
+            Dim color As XColor = XColor.FromArgb(CInt(colorref And &HFF), CInt(colorref >> 8 And &HFF), CInt(colorref >> 16 And &HFF))
+            color.A = Math.Max(0, Math.Min(100, opacity)) / 100
+            Return New XSolidBrush(color)
         End Function
 
         Private Class Annotation
