@@ -8,6 +8,7 @@ using System.Net;
 using System.Runtime.InteropServices;
 using System.Text.RegularExpressions;
 using System.Threading;
+using PdfSharp;
 using PdfSharp.Drawing;
 using PdfSharp.Fonts;
 using PdfSharp.Pdf;
@@ -99,7 +100,7 @@ namespace BCL.easyPDF7.Interop.EasyPDFPrinter
 			double y = 0;
 			foreach (string line in Wrap(text, font))
 			{
-				if (gfx == null || y + font.Height > document.Pages[0].Height.Point - Margin)
+				if (gfx == null || y + font.Height > gfx.PageSize.Height - Margin)
 				{
 					gfx?.Dispose();
 					PdfPage page = document.AddPage();
@@ -137,7 +138,7 @@ namespace BCL.easyPDF7.Interop.EasyPDFPrinter
 		private static IEnumerable<string> Wrap(string text, XFont font)
 		{
 			XGraphics measure = XGraphics.CreateMeasureContext(new XSize(1000, 1000), XGraphicsUnit.Point, XPageDirection.Downwards);
-			double width = new PdfPage().Width.Point - 2 * Margin;
+			double width = PageSizeConverter.ToSize(PageSize.A4).Width - 2 * Margin;
 			foreach (string paragraph in text.Replace("\r\n", "\n").Replace('\t', ' ').Split('\n'))
 			{
 				string rest = paragraph;

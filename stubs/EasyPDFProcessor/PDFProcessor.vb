@@ -229,7 +229,7 @@ Namespace BCL.easyPDF8.Interop.EasyPDFProcessor
 
         Private Function PageIndex(page As PdfPage) As Integer
             For index As Integer = 0 To document.PageCount - 1
-                If page IsNot Nothing AndAlso document.Pages(index).Reference Is page.Reference Then Return index
+                If document.Pages(index).Reference Is page?.Reference Then Return index
             Next
             Return -1
         End Function
