@@ -39,10 +39,11 @@ Public Class SheetTests
         Dim filled As String = RunSheet("AddFreeText", MakePdf("filled.pdf", 2), "editTo", "0", "editFillColor", "#00FF00")
 
         For page As Integer = 0 To 1
-            Assert.That(Only(clear, page).Elements.GetName("/Subtype"), [Is].EqualTo("/FreeText"))
-            Assert.That(Only(clear, page).Elements.GetString("/Contents"), [Is].EqualTo("Free text"))
-            Assert.That(Only(clear, page).Elements("/Rect").ToString(), [Is].EqualTo("[ 72 698 288 770 ]"))
-            Assert.That(Only(clear, page).Elements.ContainsKey("/C"), [Is].False)
+            Dim freeText As PdfDictionary = Only(clear, page)
+            Assert.That(freeText.Elements.GetName("/Subtype"), [Is].EqualTo("/FreeText"))
+            Assert.That(freeText.Elements.GetString("/Contents"), [Is].EqualTo("Free text"))
+            Assert.That(freeText.Elements("/Rect").ToString(), [Is].EqualTo("[ 72 698 288 770 ]"))
+            Assert.That(freeText.Elements.ContainsKey("/C"), [Is].False)
         Next
         Assert.That(Only(filled, 0).Elements("/C").ToString(), [Is].EqualTo("[ 0 1 0 ]"))
         Assert.That(Annotations(filled, 1), [Is].Empty)
@@ -71,8 +72,9 @@ Public Class SheetTests
     Public Sub AddRubberStampAddsTheChosenStandardStamp()
         Dim output As String = RunSheet("AddRubberStamp", Nothing, "comboStamp", "Final")
 
-        Assert.That(Only(output, 0).Elements.GetName("/Subtype") & Only(output, 0).Elements.GetName("/Name"), [Is].EqualTo("/Stamp/Final"))
-        Assert.That(Only(output, 0).Elements("/Rect").ToString(), [Is].EqualTo("[ 72 722 216 770 ]"))
+        Dim stamp As PdfDictionary = Only(output, 0)
+        Assert.That(stamp.Elements.GetName("/Subtype") & stamp.Elements.GetName("/Name"), [Is].EqualTo("/Stamp/Final"))
+        Assert.That(stamp.Elements("/Rect").ToString(), [Is].EqualTo("[ 72 722 216 770 ]"))
     End Sub
 
     <Test>
