@@ -20,6 +20,16 @@ Public Class MainFormTests
     End Sub
 
     <Test>
+    Public Sub OpenFileWithNoProcessorSaysSoAndOpensNothing()
+        Form.GetType().GetField("processor", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(Form, Nothing)
+        OpenHandle(MakePdf("none.pdf", 1))
+
+        Assert.That(Messages.Single(), Does.StartWith("The PDF processor could not be created"))
+        Assert.That(Application.UseWaitCursor, [Is].False)
+        Assert.That(Form.PdfHandle, [Is].Null)
+    End Sub
+
+    <Test>
     Public Sub TheOptimizeBeforeCloseBoxMakesTheHandleCompressWhatItWrites()
         Dim plain As String = OpenHandle(MakePdf("plain.pdf", 1))
         Execute(Pick("AddStamp"))

@@ -88,6 +88,12 @@ Namespace PDFProcessorHandleTest.PDFProcessorHandleTest
 				Return
 			End If
 
+			' With no processor (its creation failed at startup) there is nothing to open a file with.
+			If Me.processor Is Nothing Then
+				MessageBox.Show("The PDF processor could not be created, so no file can be opened.")
+				Return
+			End If
+
 			If openFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then
 				Return
 			End If
