@@ -4,7 +4,7 @@ Namespace PDFProcessorHandleTest.PDFProcessorHandleTest
 		''' Climbs to the topmost parent, which must be the MainForm, or DirectCast throws.
 		''' </summary>
 		Public Shared Function GetHandle(ByVal form As Form) As BCL.easyPDF8.Interop.EasyPDFProcessor.PDFProcessorHandle
-			Dim control As Control = CType(form, Control)
+			Dim control As Control = form
 			While control.Parent IsNot Nothing
 				control = control.Parent
 			End While
@@ -15,7 +15,7 @@ Namespace PDFProcessorHandleTest.PDFProcessorHandleTest
 		End Function
 
 		Public Shared Sub Log(ByVal form As Form, ByVal message As String)
-			Dim control As Control = CType(form, Control)
+			Dim control As Control = form
 			While control.Parent IsNot Nothing
 				control = control.Parent
 			End While
@@ -42,9 +42,9 @@ Namespace PDFProcessorHandleTest.PDFProcessorHandleTest
 
 		Public Shared Function ParseColor(ByVal text As String, ByRef colorref As UInt32) As Boolean
 			Try
-				Dim color__1 As Color = ColorTranslator.FromHtml(text)
+				Dim color As Color = ColorTranslator.FromHtml(text)
 				' ToOle yields a COLORREF with red in the low byte, so "#FF0000" becomes &HFF.
-				colorref = CUInt(ColorTranslator.ToOle(color__1))
+				colorref = CUInt(ColorTranslator.ToOle(color))
 				Return True
 			Catch
 				colorref = 0
@@ -60,8 +60,8 @@ Namespace PDFProcessorHandleTest.PDFProcessorHandleTest
 					Return True
 				End If
 
-				Dim color__1 As Color = ColorTranslator.FromHtml(text)
-				colorref = CUInt(ColorTranslator.ToOle(color__1))
+				Dim color As Color = ColorTranslator.FromHtml(text)
+				colorref = CUInt(ColorTranslator.ToOle(color))
 				Return True
 			Catch
 				colorref = 0
