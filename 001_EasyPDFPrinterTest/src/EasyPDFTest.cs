@@ -65,7 +65,7 @@ namespace EasyPDFPrinterTest
 			HtmlToPdfButton.Size = new Size(112, 32);
 			HtmlToPdfButton.TabIndex = 2;
 			HtmlToPdfButton.Text = "HTML to PDF";
-			HtmlToPdfButton.Click += new EventHandler(HtmlTopdfButton_Click);
+			HtmlToPdfButton.Click += new EventHandler(HtmlToPdfButton_Click);
 
 			AutoScaleBaseSize = new Size(5, 13);
 			ClientSize = new Size(304, 110);
@@ -213,7 +213,7 @@ namespace EasyPDFPrinterTest
         /// This follows the same steps as Printer_Click, but the picker offers only .html and .htm
         /// files and the file goes to ConvertHtmlToPdf.
         /// </summary>
-        private void HtmlTopdfButton_Click(object sender, EventArgs e)
+        private void HtmlToPdfButton_Click(object sender, EventArgs e)
         {
 
             Printer.Enabled = false;
